@@ -93,9 +93,8 @@ Public Class CC
     Dim lstString As New List(Of String)
     Dim cnst As String = My.Settings.CnSt
     Using cn As New MySqlConnection(cnst)
-      ' This matches the table name in every schema the connection can see, so same-named tables
-      ' elsewhere add their columns too.
-      Dim st As String = "SELECT COLUMN_NAME FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = @tbl"
+      ' Only the connection's own database is searched, so same-named tables elsewhere are left out.
+      Dim st As String = "SELECT COLUMN_NAME FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @tbl"
       Try
         Using da As New MySqlDataAdapter(st, cn)
           da.SelectCommand.Parameters.AddWithValue("@tbl", vtable)
@@ -128,9 +127,9 @@ Public Class CC
           Dim sName As String = row.Item("NAME").ToString
           Dim sComment As String = row.Item("COMMENT").ToString
           Dim sComUp As String = sComment.ToUpper
-          ' MySQL reports "VIEW" in the Comment of views here. A table whose own comment contains
-          ' "view", in any case, is left out as well.
-          If Not sComUp.Contains("VIEW") Then lstString.Add(sName)
+          ' MySQL reports exactly "VIEW" in the Comment of views here; a table's own comment may
+          ' contain "view" and the table is still listed.
+          If sComUp <> "VIEW" Then lstString.Add(sName)
         Next
       End Using
     End Using
@@ -273,13 +272,13 @@ Public Class CC
           If rtnBool Then
             ' .NET has no 24-bit integer, so mediumint is parsed as 32-bit and its range is
             ' checked by hand.
-            rtnBool = CLng(uintVal) < 16777215
+            rtnBool = CLng(uintVal) <= 16777215
           End If
         Else
           Dim intVal As Int32
           rtnBool = Int32.TryParse(sdef, intVal)
           If rtnBool Then
-            rtnBool = (-8388608 < intVal) AndAlso (intVal < 8388607)
+            rtnBool = (-8388608 <= intVal) AndAlso (intVal <= 8388607)
           End If
         End If
       Case TYP_INT
@@ -440,13 +439,13 @@ Public Class CC
     Return strList
   End Function
   ''' <summary>
-  ''' ディレクトリの文字列 vdirを、デフォルト書式（右側「\」付き）に整える
+  ''' ディレクトリの文字列 vdirを、デフォルト書式（右側に区切り文字付き）に整える
   ''' </summary>
   Public Shared Function AdjustDir(ByVal vdir As String) As String
     Dim sTmp As String = vdir
-    ' Adds one backslash only when it is missing: "C:\a" becomes "C:\a\", and "C:\a\" is
-    ' unchanged.
-    If Not sTmp.EndsWith("\") Then sTmp &= "\"
+    ' Adds the platform's separator only when it is missing: on Windows "C:\a" becomes "C:\a\",
+    ' and "C:\a\" is unchanged.
+    If Not sTmp.EndsWith(Path.DirectorySeparatorChar) Then sTmp &= Path.DirectorySeparatorChar
     Return sTmp
   End Function
   ''' <summary>

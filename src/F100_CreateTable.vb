@@ -782,10 +782,10 @@ ERR_AIC_INVALID_COLUMN:
         End If
 
         Select Case vclm.clmtype
-            ' decimal is not in this list, so its US/ZF check boxes, though editable in
-            ' SetDgvColumn, add nothing. When both are checked, only zerofill is emitted.
-            Case TYP_BIG, TYP_DBL, TYP_FLT, TYP_INT, TYP_MIN, TYP_SIN, TYP_TIN
-                'データ型がdecimal以外の数字型の場合
+            ' The types whose US/ZF check boxes are editable in SetDgvColumn. When both are
+            ' checked, only zerofill is emitted.
+            Case TYP_BIG, TYP_DBL, TYP_FLT, TYP_INT, TYP_MIN, TYP_SIN, TYP_TIN, TYP_DEC
+                'データ型が数字型の場合
                 If vclm.zerofill Then
                     vsqlDetail &= " " & STR_ZFL
                 ElseIf vclm.unsign Then
@@ -793,16 +793,15 @@ ERR_AIC_INVALID_COLUMN:
                 End If
         End Select
 
-        ' auto_increment and primary key columns skip default, not null and unique entirely;
-        ' those settings are dropped for them.
+        ' auto_increment columns skip default, not null and unique entirely; a primary key
+        ' column keeps them, so a default confirmed in CheckSColumn is written.
         If vclm.autoInc Then
             vsqlDetail &= " " & STR_AIC
 
             '自動増分設定の場合、そのカラム名は必ず主キーに含まれている
             lstPK.Add(vclm.clmname)
-        ElseIf vclm.pkey Then
-            lstPK.Add(vclm.clmname)
         Else
+            If vclm.pkey Then lstPK.Add(vclm.clmname)
             If 0 < vclm.def.Length Then
                 'デフォルト値がある場合
                 vsqlDetail &= " " & STR_DEF & " "

@@ -117,16 +117,17 @@ Public Class F150_ColumnOperation
         Dim query As String = "ALTER TABLE " & QuoteIdentifier(tblname) & _
          " DROP COLUMN " & QuoteIdentifier(columnname)
 
-        '更新件数
-        Dim cnt As Integer = 0
+        '削除成功
+        Dim dropped As Boolean = False
 
         Using cn As New MySqlConnection(_cnst)
             cn.Open()
             Using cm As New MySqlCommand(query, cn)
                 Try
-                    ' cnt stays 0 if the command throws, so a failed drop neither refreshes the
-                    ' grid nor shows OK.
-                    cnt = cm.ExecuteNonQuery
+                    ' The server answers DROP COLUMN with 0 rows affected, so success is that the
+                    ' command did not throw; a failed drop neither refreshes the grid nor shows OK.
+                    cm.ExecuteNonQuery()
+                    dropped = True
                 Catch ex As Exception
                     CC.ShowMsg(ex.Message)
                 End Try
@@ -134,7 +135,7 @@ Public Class F150_ColumnOperation
             cn.Close()
         End Using
 
-        If 0 < cnt Then
+        If dropped Then
             '再表示
             ShowGrid(tblname)
             CC.ShowMsg("OK", "INF")
