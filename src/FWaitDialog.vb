@@ -11,64 +11,43 @@ Public Class FWaitDialog
 
 #Region "外部見えプロパティ設定"
   ''' <summary>メインメッセージ</summary>
-  Public Property MainMsg As String
-    Get
-      Return lblMainMsg.Text
-    End Get
+  Public WriteOnly Property MainMsg As String
     Set(ByVal value As String)
       lblMainMsg.Text = value
     End Set
   End Property
   ''' <summary>サブメッセージ</summary>
-  Public Property SubMsg As String
-    Get
-      Return lblSubMsg.Text
-    End Get
+  Public WriteOnly Property SubMsg As String
     Set(ByVal value As String)
       lblSubMsg.Text = value
     End Set
   End Property
   ''' <summary>進行状況メッセージ</summary>
-  Public Property ProgressMsg As String
-    Get
-      Return lblProgressMsg.Text
-    End Get
+  Public WriteOnly Property ProgressMsg As String
     Set(ByVal value As String)
       lblProgressMsg.Text = value
     End Set
   End Property
   ''' <summary>進行状況の上限値</summary>
-  Public Property ProgressMax As Integer
-    Get
-      Return pgbProgress.Maximum
-    End Get
+  Public WriteOnly Property ProgressMax As Integer
     Set(ByVal value As Integer)
       pgbProgress.Maximum = value
     End Set
   End Property
   ''' <summary>進行状況の下限値</summary>
-  Public Property ProgressMin As Integer
-    Get
-      Return pgbProgress.Minimum
-    End Get
+  Public WriteOnly Property ProgressMin As Integer
     Set(ByVal value As Integer)
       pgbProgress.Minimum = value
     End Set
   End Property
   ''' <summary>進行状況を更新する際の増分</summary>
-  Public Property ProgressStep As Integer
-    Get
-      Return pgbProgress.Step
-    End Get
+  Public WriteOnly Property ProgressStep As Integer
     Set(ByVal value As Integer)
       pgbProgress.Step = value
     End Set
   End Property
   ''' <summary>進行状況バーの現在値</summary>
-  Public Property ProgressValue As Integer
-    Get
-      Return pgbProgress.Value
-    End Get
+  Public WriteOnly Property ProgressValue As Integer
     Set(ByVal value As Integer)
       pgbProgress.Value = value
     End Set
