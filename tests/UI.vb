@@ -78,6 +78,11 @@ Friend Module UI
                End Sub)
     End Sub
 
+    ''' <summary>Clicks the button named name on f (some screens keep their buttons Private).</summary>
+    Public Sub Click(ByVal f As Form, ByVal name As String)
+        CType(f.Controls.Find(name, True).Single, Button).PerformClick()
+    End Sub
+
     ''' <summary>A form's controls, nested ones included.</summary>
     Public Function Controls(ByVal parent As Control) As List(Of Control)
         Dim lst As New List(Of Control)
