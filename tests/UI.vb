@@ -17,6 +17,7 @@ Friend Module UI
     Public ReadOnly Messages As New List(Of String)
     Private ReadOnly Answers As New Queue(Of Action(Of Form))
     Private ReadOnly Busy As New HashSet(Of Form)
+    Private Failure As Exception
 
     Private ReadOnly Work As New System.Collections.Concurrent.BlockingCollection(Of Action)
     Private UiThread As Thread
@@ -44,11 +45,13 @@ Friend Module UI
         Dim done As New ManualResetEventSlim
         Messages.Clear()
         Work.Add(Sub()
+                     Failure = Nothing
                      Try
                          body()
                      Catch ex As Exception
                          err = ex
                      End Try
+                     If err Is Nothing Then err = Failure
                      Answers.Clear()
                      For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                          f.Dispose()
@@ -97,19 +100,28 @@ Friend Module UI
         Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault
         If f Is Nothing OrElse Not f.Modal OrElse Busy.Contains(f) Then Exit Sub
         Busy.Add(f)
-        Try
-            Dim isBox As Boolean = f.GetType.Name = "MessageBoxForm"
-            If isBox Then Messages.Add(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f).ToString)
-            If 0 < Answers.Count Then
-                Answers.Dequeue()(f)
-            ElseIf isBox Then
-                f.DialogResult = DialogResult.OK
-            Else
-                f.Close()
-            End If
-        Finally
-            Busy.Remove(f)
-        End Try
+        Dim isBox As Boolean = f.GetType.Name = "MessageBoxForm"
+        If isBox Then Messages.Add(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f).ToString)
+        Dim action As Action(Of Form)
+        If 0 < Answers.Count Then
+            action = Answers.Dequeue()
+        ElseIf isBox Then
+            action = Sub(b) b.DialogResult = DialogResult.OK
+        Else
+            action = Sub(b) b.Close()
+        End If
+        ' Run after this Tick returns: Mono's timer does not tick inside a Tick, and the action may
+        ' open boxes of its own.
+        f.BeginInvoke(Sub()
+                          Try
+                              action(f)
+                          Catch ex As Exception
+                              Failure = ex
+                              f.Close()
+                          Finally
+                              Busy.Remove(f)
+                          End Try
+                      End Sub)
     End Sub
 
     ''' <summary>Runs sql as the test user on database db ("" for none); returns the first value.</summary>
