@@ -430,6 +430,9 @@ Public Class F100_CreateTable
         ' AddRange; reordering the columns silently breaks this check. F4 opens the drop-down
         ' of the combo editing control, so entering the type cell shows the list at once.
         If e.ColumnIndex = 1 Then
+            ' Mono's grid raises no RowsAdded for a row the user starts in the new-row line, so
+            ' such a row gets its type items here.
+            If CType(grdView.Rows(e.RowIndex).Cells(CLM_TYP), DataGridViewComboBoxCell).Items.Count = 0 Then SetItems2DataTypeCell(grdView.Rows(e.RowIndex).Cells(CLM_TYP))
             'コンボボックスのフォーカス時コンボボックス展開
             SendKeys.Send("{F4}")
         End If
