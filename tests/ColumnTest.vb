@@ -9,9 +9,14 @@ Public Class ColumnTest
 
     ''' <summary>Fills a new F100 grid row; flags names the checked columns (Unsigned PKey AInc NNull Uniq).</summary>
     Private Sub AddRow(ByVal g As DataGridView, nm$, typ$, size$, flags$, def$)
-        Dim r = g.Rows(g.Rows.Add())
-        r.Cells("clmName").Value = nm
-        r.Cells("clmType").Value = typ
+        ' 新規行に入力する（利用者と同じ）
+        Dim r = g.Rows(g.NewRowIndex)
+        g.CurrentCell = r.Cells("clmName")
+        g.BeginEdit(True)
+        g.EditingControl.Text = nm
+        g.EndEdit()
+        g.CurrentCell = r.Cells("clmType")
+        r.Cells("clmType").Value = CType(r.Cells("clmType"), DataGridViewComboBoxCell).Items.Cast(Of String).Single(Function(x) x = typ)
         r.Cells("clmSize").Value = size
         r.Cells("clmDefault").Value = def
         For Each c In {"Unsigned", "PKey", "AInc", "NNull", "Uniq"}
