@@ -35,6 +35,11 @@ Public Class F130_Operation
         '編集中のセル・行を確定する
         grdView.EndEdit()
         BindingContext(_dt).EndCurrentEdit()
+        ' A row added but left blank is not written; Mono's grid leaves one behind when a row is
+        ' started in the new-row line.
+        For Each r As DataRow In _dt.Select("", "", DataViewRowState.Added)
+            If String.Join("", r.ItemArray).Length = 0 Then r.Delete()
+        Next
 
         Using cn As New MySqlConnection(_cnst)
             cn.Open()

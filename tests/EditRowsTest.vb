@@ -13,6 +13,7 @@ Public Class EditRowsTest
                    f.lbxTable.SelectedItem = "fruit"
                    Dim dt = CType(f.grdView.DataSource, DataTable)
                    dt.Rows.Add(4, "durian")
+                   dt.Rows.Add() ' a row started and left blank
                    f.grdView.Rows(1).Cells("name").Value = "blueberry"
                    CType(f.grdView.Rows(0).DataBoundItem, DataRowView).Delete()
                    UI.Press(DialogResult.OK)
