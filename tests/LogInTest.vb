@@ -12,11 +12,20 @@ Public Class LogInTest
     End Sub
 
     <Fact>
-    Public Sub WrongPasswordShowsMessagesAndStays()
+    Public Sub WrongPasswordOrRefusedLogInShowsAMessageAndStays()
+        UI.Fresh("t_login_gone")
         UI.Run(Sub()
-                   Dim f = UI.LogIn("t_login", "wrong")
+                   Dim f = UI.LogIn("t_login_gone", "wrong")
                    Assert.Equal({"このユーザーがアクセスできるデータベースはありません。", "データベース を選択してください。"}, UI.Messages)
+                   f.txtPW.Text = UI.PASSWORD
+                   f.cbxDb.DroppedDown = True
+                   f.cbxDb.DroppedDown = False
+                   f.cbxDb.SelectedItem = "t_login_gone"
+                   UI.Sql("", "DROP DATABASE t_login_gone")
+                   f.btnLogIn.PerformClick()
+                   Assert.Contains("Unknown database", UI.Messages(2))
                    Assert.True(f.Visible)
+                   Assert.False(PrilaDex.My.MyProject.Forms.F050_Menu.Visible)
                End Sub)
     End Sub
 End Class
