@@ -56,6 +56,22 @@ Public Class ReadTest
     End Sub
 
     <Fact>
+    Public Sub MoreThan5000RowsAreCutTo5000WhenAccepted()
+        UI.Fresh("t_read_big", "CREATE TABLE n (i INT)", "INSERT INTO n SELECT seq FROM seq_1_to_5001")
+        Dim shown = ""
+        UI.Run(Sub()
+                   UI.LogIn("t_read_big")
+                   Dim f = Open(Of F110_TableRead)(Function(m) m.btnRead)
+                   UI.Press(DialogResult.OK)
+                   UI.Answer(Sub(v) shown = Grid(v))
+                   f.btnRead.PerformClick()
+                   Assert.StartsWith("データ数が 5001件と多いので、5000件に絞って", UI.Messages.Single)
+               End Sub)
+        Assert.StartsWith("レコード数：5000 フィールド数：1 1;2;", shown)
+        Assert.EndsWith(";5000", shown)
+    End Sub
+
+    <Fact>
     Public Sub ReadViewShowsRowsAndCreateSql()
         Dim shown = "", sql = ""
         UI.Run(Sub()
