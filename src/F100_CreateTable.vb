@@ -1037,6 +1037,8 @@ ERR_AIC_INVALID_COLUMN:
             ' Size is editable only for these types.
             Case TYP_CHR, TYP_VCH,
                  TYP_DBL, TYP_FLT, TYP_DEC
+                ' Mono keeps a cell read-only while its column is; other types lock theirs below.
+                grdView.Columns(CLM_SIZ).ReadOnly = False
                 gridview.Cells(CLM_SIZ).ReadOnly = False
                 gridview.Cells(CLM_SIZ).Style.BackColor = COL_WIN
             Case Else
