@@ -116,6 +116,9 @@ Public Class F100_CreateTable
     '■ フォーム起動
     Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         CC.SetForm(Me)
+        ' Mono's grid moves its current cell to the first cell when the form's BindingContext is
+        ' first made, which a combo cell's Items does on entering the type cell; made here instead.
+        BindingContext = New BindingContext()
         '画面初期化
         InitializeForm()
     End Sub
@@ -427,14 +430,14 @@ Public Class F100_CreateTable
     '▼ コンボボックスフォーカス
     Private Sub grdView_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdView.CellEnter
         ' Column index 1 is clmType only because of the column order in the Designer's
-        ' AddRange; reordering the columns silently breaks this check. F4 opens the drop-down
-        ' of the combo editing control, so entering the type cell shows the list at once.
+        ' AddRange; reordering the columns silently breaks this check. Beginning the edit and
+        ' dropping the editing control's list down shows the list at once on entering the cell.
         If e.ColumnIndex = 1 Then
             ' Mono's grid raises no RowsAdded for a row the user starts in the new-row line, so
             ' such a row gets its type items here.
             If CType(grdView.Rows(e.RowIndex).Cells(CLM_TYP), DataGridViewComboBoxCell).Items.Count = 0 Then SetItems2DataTypeCell(grdView.Rows(e.RowIndex).Cells(CLM_TYP))
             'コンボボックスのフォーカス時コンボボックス展開
-            SendKeys.Send("{F4}")
+            If grdView.BeginEdit(False) Then CType(grdView.EditingControl, ComboBox).DroppedDown = True
         End If
     End Sub
 

@@ -14,10 +14,18 @@ Public Class ColumnTest
         g.CurrentCell = r.Cells("clmName")
         g.BeginEdit(True)
         g.EditingControl.Text = nm
+        Dim tab = Message.Create(g.EditingControl.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero) ' WM_KEYDOWN
+        g.EditingControl.PreProcessMessage(tab)
+        Application.DoEvents()
+        ' Tab で型セルに入るとその一覧が開く
+        CType(g.EditingControl, ComboBox).SelectedItem = typ
         g.EndEdit()
-        g.CurrentCell = r.Cells("clmType")
-        r.Cells("clmType").Value = CType(r.Cells("clmType"), DataGridViewComboBoxCell).Items.Cast(Of String).Single(Function(x) x = typ)
-        r.Cells("clmSize").Value = size
+        If 0 < size.Length Then
+            g.CurrentCell = r.Cells("clmSize")
+            Assert.True(g.BeginEdit(True))
+            g.EditingControl.Text = size
+            g.EndEdit()
+        End If
         r.Cells("clmDefault").Value = def
         For Each c In {"Unsigned", "PKey", "AInc", "NNull", "Uniq"}
             r.Cells("clm" & c).Value = flags.Contains(c)
