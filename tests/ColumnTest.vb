@@ -16,7 +16,6 @@ Public Class ColumnTest
         g.EditingControl.Text = nm
         Dim tab = Message.Create(g.EditingControl.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero) ' WM_KEYDOWN
         g.EditingControl.PreProcessMessage(tab)
-        Application.DoEvents()
         ' Tab で型セルに入るとその一覧が開く
         CType(g.EditingControl, ComboBox).SelectedItem = typ
         g.EndEdit()
