@@ -38,7 +38,8 @@ Public Class F110_TableRead
     Private Sub btnRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRead.Click
         Dim count As Integer
         Dim sql As String
-        Dim table As String = Me.lbxTable.SelectedItem.ToString
+        ' A database without tables has no selected item; the table name is then empty.
+        Dim table As String = CStr(Me.lbxTable.SelectedItem)
         '***********************************************************
         ' SQLをチェック
         '***********************************************************
@@ -56,6 +57,13 @@ Public Class F110_TableRead
         ' value.
         If sql.ToUpper.Contains("DROP") Then
             CC.ShowMsg("[DROP] を含むSQL文は取り扱えません。", "EXC")
+            Me.tbxSQL.Focus()
+            Return
+        End If
+        ' A second statement after a ";" would run with the first, so only one is taken; a ";"
+        ' inside a quoted value is refused too.
+        If sql.TrimEnd(";"c).Contains(";") Then
+            CC.ShowMsg("複数のSQL文は取り扱えません。", "EXC")
             Me.tbxSQL.Focus()
             Return
         End If
@@ -175,8 +183,8 @@ Public Class F110_TableRead
         ' SQLのチェックとデータ件数計測とフィールドチェック
         '***********************************************************
         Using cn As New MySqlConnection(Me._cnst)
-            cn.Open()
             Try
+                cn.Open()
                 Using cmd As New MySqlCommand(vsql, cn)
                     rd = cmd.ExecuteReader
                     fieldNull = rd.FieldCount
@@ -269,7 +277,7 @@ Public Class F110_TableRead
         Dim table As String
         Dim i As Integer                'Int32
 
-        If Not Me.chkAutoSql.Checked Then Return
+        If Not Me.chkAutoSql.Checked OrElse Me.lbxTable.SelectedIndex < 0 Then Return
         table = Me.lbxTable.SelectedItem.ToString
         cbxSel = Me.cbxSelect.Text
         ' "なし" must match the item added in InitializeForm. The result is " " or " DISTINCT ",

@@ -250,7 +250,7 @@ Public Class F111_TableView
                         Else
                            'バー更新前の処理
                            '  初回・50件ごとにサブメッセージを更新
-                           If iRow = 0 Or iRow <> 1 And iRow Mod 50 = 1 Then
+                           If iRow Mod 50 = 1 Then
                               'マーキーラベルに更新を通知
                               wd.SubMsg = "50件ごとに表示を更新しています……：" & (Convert.ToInt32(iRow / 50) + 1).ToString
                            End If

@@ -85,6 +85,12 @@ Public Class F114_ReadView
             tbxSQL.Focus()
             Return
         End If
+        ' A second statement after a ";" would run with the first, so only one is taken.
+        If strSql.TrimEnd(";"c).Contains(";") Then
+            CC.ShowMsg("複数のSQL文は取り扱えません。", "EXC")
+            tbxSQL.Focus()
+            Return
+        End If
 
         ' ダイアログの生成と表示
         iCount = 0
@@ -239,8 +245,8 @@ Public Class F114_ReadView
         ' まず、ビュー列にカラム名＝別名を５つまで作成
         ' しておかないとエラーになる（特に作成SQL生成機能使用時）
         Using cn As New MySqlConnection(_cnst)
-            cn.Open()
             Try
+                cn.Open()
                 Using cm As New MySqlCommand(vsql, cn)
                     Dim rd As MySqlDataReader                               ' データリーダーオブジェクト
                     rd = cm.ExecuteReader()

@@ -92,18 +92,37 @@ Public Class ReadTest
         UI.Run(Sub()
                    UI.LogIn(DB)
                    Dim f = Open(Of F110_TableRead)(Function(m) m.btnRead)
-                   For Each s In {"", "DELETE FROM item", "SELECT 1; DROP TABLE item"}
+                   For Each s In {"", "DELETE FROM item", "SELECT 1; DROP TABLE item", "SELECT 1; DELETE FROM item"}
                        f.tbxSQL.Text = s
                        f.btnRead.PerformClick()
                    Next
                    f.Close()
                    Dim g = Open(Of F114_ReadView)(Function(m) m.btnReadView)
-                   For Each s In {"", "SELECT 1; DROP TABLE item"}
+                   For Each s In {"", "SELECT 1; DROP TABLE item", "SELECT 1; DELETE FROM item"}
                        g.tbxSQL.Text = s
                        g.btnRead.PerformClick()
                    Next
-                   Dim e = "SQL文を入力してください。", d = "[DROP] を含むSQL文は取り扱えません。"
-                   Assert.Equal({e, "SQL文は「SELECT(select)」から始めてください。", d, e, d}, UI.Messages)
+                   Dim e = "SQL文を入力してください。", d = "[DROP] を含むSQL文は取り扱えません。", b = "複数のSQL文は取り扱えません。"
+                   Assert.Equal({e, "SQL文は「SELECT(select)」から始めてください。", d, b, e, d, b}, UI.Messages)
+               End Sub)
+        Assert.Equal(4L, UI.Sql(DB, "SELECT COUNT(*) FROM item"))
+    End Sub
+
+    <Fact>
+    Public Sub ReadShowsTheServerErrorAndStaysUsable()
+        UI.Run(Sub()
+                   UI.LogIn(DB)
+                   Dim f = Open(Of F110_TableRead)(Function(m) m.btnRead)
+                   UI.Sql("", "DROP DATABASE " & DB)
+                   f.btnRead.PerformClick()
+                   Assert.True(f.Enabled)
+                   f.Close()
+                   UI.Fresh(DB, "CREATE VIEW v AS SELECT 1 AS a")
+                   Dim g = Open(Of F114_ReadView)(Function(m) m.btnReadView)
+                   UI.Sql("", "DROP DATABASE " & DB)
+                   g.btnRead.PerformClick()
+                   Assert.True(g.Enabled)
+                   Assert.Equal({"Unknown database 't_read_db'", "Unknown database 't_read_db'"}, UI.Messages)
                End Sub)
     End Sub
 
