@@ -62,7 +62,7 @@ Public Class CC
     ' System schemas are dropped. The name is lowercased because the exclusion list holds
     ' lowercase names.
     Dim baseList As List(Of String) = GetBaseList()
-    Dim cnSt As String = "SERVER='" + server + "';UID='" + user + "';PASSWORD='" + pw + "'"
+    Dim cnSt As String = (New MySqlConnectionStringBuilder With {.Server = server, .UserID = user, .Password = pw}).ConnectionString
     Using cn As New MySqlConnection(cnSt)
       Dim st As String = "SELECT SCHEMA_NAME FROM information_schema.SCHEMATA"
       Using da As New MySqlDataAdapter(st, cn)
@@ -105,7 +105,8 @@ Public Class CC
           Next
         End Using
       Catch ex As Exception
-        ' Any failure yields an empty list, which looks the same as a table with no columns.
+        ' A failure is shown, and yields an empty list.
+        ShowMsg(ex.Message, "EXC")
         lstString.Clear()
       End Try
     End Using
@@ -346,8 +347,10 @@ Public Class CC
       Case TYP_TIM
         Dim tmspVal As TimeSpan
         rtnBool = TimeSpan.TryParse(sdef, tmspVal)
-        If rtnBool Then rtnBool = Math.Abs(tmspVal.Hours) < 839
+        If rtnBool Then rtnBool = Math.Abs(tmspVal.TotalHours) < 839
     End Select
+    ' The current time (current_timestamp() as the server shows it) fits datetime and timestamp.
+    If (stype = TYP_DTM OrElse stype = TYP_TST) AndAlso sdef.ToUpper.StartsWith("CURRENT_TIMESTAMP") Then rtnBool = True
     Return rtnBool
   End Function
   ''' <summary>
@@ -358,6 +361,8 @@ Public Class CC
     ' Accepts "p" alone (digits, not exactly "0") or "p,q" with q below p. "10,2" and "5" pass;
     ' "2,2" and "2,3" fail.
     Dim arrSpl() As String = sizeval.Split(DLMT)
+    ' A number too large for Integer is no proper size either.
+    Dim p, q As Integer
     If arrSpl.Length = 1 Then
       If Not IsDigit(arrSpl(0).Trim) OrElse arrSpl(0).Trim = "0" Then
         bOk = False
@@ -365,7 +370,7 @@ Public Class CC
     ElseIf arrSpl.Length = 2 Then
       If Not IsDigit(arrSpl(0).Trim) OrElse Not IsDigit(arrSpl(1).Trim) Then
         bOk = False
-      ElseIf Integer.Parse(arrSpl(0)) <= Integer.Parse(arrSpl(1)) Then
+      ElseIf Not Integer.TryParse(arrSpl(0), p) OrElse Not Integer.TryParse(arrSpl(1), q) OrElse p <= q Then
         bOk = False
       End If
     Else
@@ -386,10 +391,10 @@ Public Class CC
       If Not IsDigit(str0) Then
         bOk = False
       Else
-        Dim iVal As Integer = Integer.Parse(str0)
+        Dim iVal As Integer
         ' M must be 1–65. When D is given, it must be 0–30 and below M: "10,2" and "65,30" pass,
-        ' while "66" and "5,5" fail.
-        If iVal = 0 OrElse 65 < iVal Then
+        ' while "66" and "5,5" fail, and so does a number too large for Integer.
+        If Not Integer.TryParse(str0, iVal) OrElse iVal = 0 OrElse 65 < iVal Then
           bOk = False
         End If
       End If
@@ -398,12 +403,12 @@ Public Class CC
       If Not IsDigit(str0) OrElse Not IsDigit(str1) Then
         bOk = False
       Else
-        Dim iVal0 As Integer = Integer.Parse(str0)
-        If iVal0 = 0 OrElse 65 < iVal0 Then
+        Dim iVal0 As Integer
+        If Not Integer.TryParse(str0, iVal0) OrElse iVal0 = 0 OrElse 65 < iVal0 Then
           bOk = False
         End If
-        Dim iVal1 As Integer = Integer.Parse(str1)
-        If 30 < iVal1 Then
+        Dim iVal1 As Integer
+        If Not Integer.TryParse(str1, iVal1) OrElse 30 < iVal1 Then
           bOk = False
         ElseIf iVal0 <= iVal1 Then
           bOk = False

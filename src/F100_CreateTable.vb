@@ -474,10 +474,11 @@ Public Class F100_CreateTable
 
         'rowcount - 1は新規行なので、rowcount - 2が追加された行
         If 1 < rowcount Then
-            ' Assumes the added row sits just above the placeholder at rowcount - 2.
+            ' Assumes the added row sits just above the placeholder at rowcount - 2. A row moved by
+            ' btnUp or btnDown is inserted again with its items, so a cell that has them keeps them.
             Dim Row As DataGridViewRow = grdView.Rows(rowcount - 2)
             Dim Cell As DataGridViewCell = Row.Cells(CLM_TYP)
-            SetItems2DataTypeCell(Cell)
+            If CType(Cell, DataGridViewComboBoxCell).Items.Count = 0 Then SetItems2DataTypeCell(Cell)
         End If
     End Sub
 

@@ -121,9 +121,9 @@ Public Class F150_ColumnOperation
         Dim dropped As Boolean = False
 
         Using cn As New MySqlConnection(_cnst)
-            cn.Open()
             Using cm As New MySqlCommand(query, cn)
                 Try
+                    cn.Open()
                     ' The server answers DROP COLUMN with 0 rows affected, so success is that the
                     ' command did not throw; a failed drop neither refreshes the grid nor shows OK.
                     cm.ExecuteNonQuery()
@@ -341,8 +341,10 @@ Public Class F150_ColumnOperation
                 'グリッドの汎用書式設定
                 CC.SetGridProperty(grdView)
 
-                ' Starts with no row selected, which matches EnableBtnAdd(True) below.
+                ' Starts with no row selected, which matches EnableBtnAdd(True) below, so no row
+                ' is remembered as clicked either.
                 grdView.ClearSelection()
+                _gridSI = -1
 
                 btnExcel.Enabled = True
                 btnSetPK.Enabled = True

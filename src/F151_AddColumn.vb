@@ -83,13 +83,16 @@ Public Class F151_AddColumn
             tbxColumnName.Focus()
             Exit Sub
         End If
-        ' Size and default are checked only by their Validating handlers. Here only the name and
-        ' type are required.
+        ' Size and default are checked by their Validating handlers; the default once more here,
+        ' since the type may have changed after it was entered.
         If cbxType.SelectedIndex < 0 Then
             ShowMsg("データ型を選択してください。")
             cbxType.Focus()
             Exit Sub
         End If
+        Dim ev As New System.ComponentModel.CancelEventArgs
+        tbxDefault_Validating(tbxDefault, ev)
+        If ev.Cancel Then Exit Sub
         AddColumn(name)
         ' DialogResult is still unset if the user cancelled or the statement failed, so the form
         ' stays open for correction.
@@ -288,16 +291,17 @@ Public Class F151_AddColumn
         ' A default of NULL, in any letter case, writes no default clause at all.
         If 0 < defstr.Length AndAlso defstr.ToUpper <> "NULL" Then
             sql &= " default "
-            ' Text and date/time defaults are wrapped by Apo. Numeric defaults go in as typed and
-            ' rely on tbxDefault_Validating.
+            ' Text and date/time defaults are wrapped by Apo, but for the current time, a keyword.
+            ' Numeric defaults go in as typed and rely on tbxDefault_Validating.
             Select Case typ
+                Case TYP_DTM, _
+                     TYP_TST
+                    sql &= If(defstr.ToUpper.StartsWith("CURRENT_TIMESTAMP"), defstr, Apo(defstr))
                 Case TYP_CHR, _
                      TYP_DAT, _
-                     TYP_DTM, _
                      TYP_LTX, _
                      TYP_MTX, _
                      TYP_TIM, _
-                     TYP_TST, _
                      TYP_TTX, _
                      TYP_TXT, _
                      TYP_VCH
@@ -317,10 +321,10 @@ Public Class F151_AddColumn
             Case STR_LAST
             ' Nothing is written here, so MySQL appends the column at the end.
             Case Else
-                sql &= " AFTER " & pos
+                sql &= " AFTER `" & pos.Replace("`", "``") & "`"
         End Select
         ' Example: varchar, size 20, default abc, not null, after col1 gives "ALTER TABLE t ADD c
-        ' varchar (20) default 'abc' not null AFTER col1".
+        ' varchar (20) default 'abc' not null AFTER `col1`".
         Return sql
     End Function
 
@@ -335,9 +339,9 @@ Public Class F151_AddColumn
         tbxSql.Text = sql
         If MsgCanceled("カラムを追加します。") Then Exit Sub
         Using cn As New MySqlConnection(_cnst)
-            cn.Open()
             Using cmd As New MySqlCommand(sql, cn)
                 Try
+                    cn.Open()
                     cmd.ExecuteNonQuery()
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 Catch ex As Exception

@@ -362,11 +362,20 @@ Public Class F152_AlterColumn
                     sq &= " default "
                     Select Case typ
                         ' Text, date and time types pass the default through CC.Apo. All other
-                        ' types take it as typed, e.g. default 0.
-                        Case TYP_CHR, TYP_DAT, TYP_DTM, TYP_LTX, TYP_MTX, _
-                             TYP_TIM, TYP_TST, TYP_TTX, TYP_TXT, TYP_VCH
+                        ' types take it as typed, e.g. default 0, once it fits the type chosen now.
+                        ' The current time (current_timestamp() as the server shows it) is a
+                        ' keyword and is not quoted.
+                        Case TYP_DTM, TYP_TST
+                            sq &= If(def.ToUpper.StartsWith("CURRENT_TIMESTAMP"), def, CC.Apo(def))
+                        Case TYP_CHR, TYP_DAT, TYP_LTX, TYP_MTX, _
+                             TYP_TIM, TYP_TTX, TYP_TXT, TYP_VCH
                             sq &= CC.Apo(def)
                         Case Else
+                            If Not CC.IsDefaultOK(typ, def, chkUS.Checked) Then
+                                CC.ShowMsg("既定値が不適切です。")
+                                tbxDefault.Focus()
+                                Return String.Empty
+                            End If
                             sq &= def
                     End Select
                 End If
@@ -387,9 +396,9 @@ Public Class F152_AlterColumn
 
     Private Sub AlterColumn(ByVal sql As String)
         Using cn As New MySqlConnection(_cnst)
-            cn.Open()
             Using cm As New MySqlCommand(sql, cn)
                 Try
+                    cn.Open()
                     cm.ExecuteNonQuery()
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 Catch ex As Exception

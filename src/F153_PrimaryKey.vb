@@ -91,9 +91,9 @@ Public Class F153_PrimaryKey
 
     Private Sub SetPrimaryKey(ByVal sql As String)
         Using cn As New MySqlConnection(_cnst)
-            cn.Open()
             Using cm As New MySqlCommand(sql, cn)
                 Try
+                    cn.Open()
                     cm.ExecuteNonQuery()
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 Catch ex As Exception

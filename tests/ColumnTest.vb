@@ -42,6 +42,21 @@ Public Class ColumnTest
         Return Application.OpenForms.OfType(Of F100_CreateTable).Single
     End Function
 
+    Private Function OpenF150(ByVal db As String) As F150_ColumnOperation
+        UI.LogIn(db)
+        PrilaDex.My.MyProject.Forms.F050_Menu.btnColumn.PerformClick()
+        Dim f = Application.OpenForms.OfType(Of F150_ColumnOperation).Single
+        f.lbxTable.SelectedItem = "t"
+        Return f
+    End Function
+
+    ''' <summary>Selects and clicks row i of F150's grid (as a user does).</summary>
+    Private Sub ClickRow(ByVal f As Form, ByVal i As Integer)
+        Dim g As DataGridView = Ctl(f, "grdView")
+        g.CurrentCell = g.Rows(i).Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(1, i)})
+    End Sub
+
     <Fact>
     Public Sub CreateTableWritesEveryColumnAsEntered()
         UI.Fresh("t_col_make")
@@ -73,6 +88,12 @@ Public Class ColumnTest
                    Dim g As DataGridView = Ctl(f, "grdView")
                    AddRow(g, "a", "int", "", "", "")
                    AddRow(g, "A", "varchar", "", "", "")
+                   ' 行を上へ・下へ移しても型の一覧は重ならない
+                   g.Rows(1).Selected = True
+                   Ctl(f, "btnUp").PerformClick()
+                   Ctl(f, "btnDown").PerformClick()
+                   Assert.Equal({"a", "A"}, {0, 1}.Select(Function(i) g.Rows(i).Cells("clmName").Value))
+                   Assert.Equal({CC.TYPCOL.Length, CC.TYPCOL.Length}, {0, 1}.Select(Function(i) CType(g.Rows(i).Cells("clmType"), DataGridViewComboBoxCell).Items.Count))
                    Ctl(f, "btnCreate").PerformClick()
                    g.Rows(1).Cells("clmName").Value = "b"
                    Ctl(f, "btnCreate").PerformClick()
@@ -88,16 +109,8 @@ Public Class ColumnTest
         Dim xls = Path.Combine(Path.GetTempPath(), "t_col_ops.xls")
         File.Delete(xls)
         UI.Run(Sub()
-                   UI.LogIn(DB)
-                   PrilaDex.My.MyProject.Forms.F050_Menu.btnColumn.PerformClick()
-                   Dim f = Application.OpenForms.OfType(Of F150_ColumnOperation).Single
-                   f.lbxTable.SelectedItem = "t"
+                   Dim f = OpenF150(DB)
                    Dim g As DataGridView = Ctl(f, "grdView")
-                   ' 行を選択してクリック（利用者と同じ）
-                   Dim click = Sub(i As Integer)
-                                   g.CurrentCell = g.Rows(i).Cells(1)
-                                   GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(1, i)})
-                               End Sub
 
                    UI.Answer(Sub(d)
                                  Dim a = CType(d, F151_AddColumn)
@@ -112,7 +125,7 @@ Public Class ColumnTest
                    Ctl(f, "btnAdd").PerformClick()
                    Assert.Equal("id int(11) PRI NO - |nm varchar(10)  YES NULL |x int(11)  YES NULL |qty decimal(8,2) unsigned  YES 1.00 ", Cols(DB, "t"))
 
-                   click(1)
+                   ClickRow(f, 1)
                    UI.Answer(Sub(d)
                                  Dim a = CType(d, F152_AlterColumn)
                                  a.chkAlterClmName.Checked = True
@@ -125,7 +138,7 @@ Public Class ColumnTest
                    Ctl(f, "btnAlter").PerformClick()
                    Assert.Equal("id int(11) PRI NO - |title varchar(30)  NO - |x int(11)  YES NULL |qty decimal(8,2) unsigned  YES 1.00 ", Cols(DB, "t"))
 
-                   click(2)
+                   ClickRow(f, 2)
                    UI.Press(DialogResult.OK)
                    Ctl(f, "btnDelete").PerformClick()
                    Assert.Equal({"カラムを追加します。", "カラムを変更します。", "[x]カラムを削除します。", "OK"}, UI.Messages)
@@ -149,6 +162,48 @@ Public Class ColumnTest
             Assert.Equal("No Field Type Null Key Default Extra FieldMod", String.Join(" ", sh.GetRow(0).Cells.Select(Function(c) c.StringCellValue)))
             Assert.Equal({"id", "title", "qty"}, {1, 2, 3}.Select(Function(i) sh.GetRow(i).GetCell(1).StringCellValue))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AlterKeepsACurrentTimeDefault()
+        UI.Fresh("t_col_time", "CREATE TABLE t (id int PRIMARY KEY, ts timestamp NOT NULL DEFAULT CURRENT_TIMESTAMP)")
+        UI.Run(Sub()
+                   Dim f = OpenF150("t_col_time")
+                   ClickRow(f, 1)
+                   UI.Answer(Sub(d)
+                                 Dim a = CType(d, F152_AlterColumn)
+                                 a.chkUnique.Checked = True
+                                 a.btnAlter.PerformClick()
+                                 a.Close()
+                             End Sub)
+                   UI.Press(DialogResult.OK)
+                   Ctl(f, "btnAlter").PerformClick()
+                   Assert.Equal({"カラムを変更します。"}, UI.Messages)
+               End Sub)
+        Assert.Equal("id int(11) PRI NO - |ts timestamp UNI NO current_timestamp() ", Cols("t_col_time", "t"))
+    End Sub
+
+    <Fact>
+    Public Sub ColumnChangesShowTheServerError()
+        UI.Fresh("t_col_gone", "CREATE TABLE t (id int PRIMARY KEY, x int)")
+        UI.Run(Sub()
+                   Dim f = OpenF150("t_col_gone")
+                   UI.Sql("", "DROP DATABASE t_col_gone")
+                   UI.Answer(Sub(d)
+                                 Dim a = CType(d, F151_AddColumn)
+                                 a.tbxColumnName.Text = "y"
+                                 a.cbxType.SelectedItem = "int"
+                                 a.btnAdd.PerformClick()
+                                 a.Close()
+                             End Sub)
+                   UI.Press(DialogResult.OK)
+                   Ctl(f, "btnAdd").PerformClick()
+                   ClickRow(f, 1)
+                   UI.Press(DialogResult.OK)
+                   Ctl(f, "btnDelete").PerformClick()
+                   Dim gone = "Unknown database 't_col_gone'"
+                   Assert.Equal({"カラムを追加します。", gone, "[x]カラムを削除します。", gone}, UI.Messages)
+               End Sub)
     End Sub
 
     <Fact>
