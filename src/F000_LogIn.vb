@@ -78,7 +78,7 @@ Public Class F000_LogIn
                 cbxDb.Items.Add(lst(idx))
             Next
         Catch ex As Exception
-            ShowMsg("このユーザーがアクセスできるデータベースはありません。", "EXC")
+            ShowMsg(ex.Message, "EXC")
         End Try
     End Sub
 

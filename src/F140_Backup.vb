@@ -53,7 +53,7 @@ Public Class F140_Backup
             p.StartInfo.WorkingDirectory = AdjustDir(Path.GetDirectoryName(cmd))
 
             ' コマンドライン引数を指定する
-            p.StartInfo.Arguments = "-u """ & txtUser1.Text.Trim & """ -p""" & txtPW1.Text & """ --databases """ & cbxDbBU.SelectedItem.ToString & """ -r """ & bfile & """"
+            p.StartInfo.Arguments = "--host=""" & My.Settings.F000Computer & """ -u """ & txtUser1.Text.Trim & """ -p""" & txtPW1.Text & """ --databases """ & cbxDbBU.SelectedItem.ToString & """ -r """ & bfile & """"
             ' コンソールウィンドウを開かない
             p.StartInfo.CreateNoWindow = True
             ' シェル機能を使用しない
@@ -61,10 +61,18 @@ Public Class F140_Backup
             ' 標準入出力をリダイレクトする
             p.StartInfo.RedirectStandardInput = True
             p.StartInfo.RedirectStandardOutput = True
+            p.StartInfo.RedirectStandardError = True
             ' 起動
             p.Start()
+            Dim err As String = p.StandardError.ReadToEnd()
             p.WaitForExit()
+            ' 失敗したらそのエラーを表示する
+            Dim code As Integer = p.ExitCode
             p.Close()
+            If code <> 0 Then
+                ShowMsg(err, "EXC")
+                Exit Sub
+            End If
             ShowMsg("OK", "INF")
             '処理フォルダの保存
             My.Settings.F140SaveFolder = Path.GetDirectoryName(bfile)
@@ -166,6 +174,8 @@ Public Class F140_Backup
                 p.StartInfo.RedirectStandardInput = False
                 p.Start()
                 p.WaitForExit()
+                ' 復元に失敗したら OK とせずに下の Catch で表示する
+                If p.ExitCode <> 0 Then Throw New Exception("復元に失敗しました。（終了コード " & p.ExitCode.ToString & "）")
                 p.Close()
             End Using
             ShowMsg("OK", "INF")
@@ -220,7 +230,7 @@ Public Class F140_Backup
             End If
 
         Catch ex As Exception
-            ShowMsg("このユーザーがアクセスできるデータベースはありません。", "EXC")
+            ShowMsg(ex.Message, "EXC")
         End Try
     End Sub
 
@@ -335,7 +345,7 @@ Public Class F140_Backup
         Dim db As String = cbxDbRS.SelectedItem.ToString
 
         '「exeファイル --host=server --user=user --password=pw db < バックアップファイル名」をバッチファイルとして出力する
-        Dim cmd As String = """" & mysqlpath & """ --host=" & server & " --user=""" & user.Replace("%", "%%") & """ --password=""" & pw.Replace("%", "%%") & """ """ & db & """ < """ & bfile & """"
+        Dim cmd As String = """" & mysqlpath & """ --host=" & server & " --user=""" & user.Replace("%", "%%").Replace("""", """""") & """ --password=""" & pw.Replace("%", "%%").Replace("""", """""") & """ """ & db & """ < """ & bfile & """"
         Using sw As StreamWriter = New StreamWriter(BAT_FILE, False, Encoding.Default)
             sw.Write(cmd)
             sw.Close()

@@ -16,7 +16,8 @@ Public Class LogInTest
         UI.Fresh("t_login_gone")
         UI.Run(Sub()
                    Dim f = UI.LogIn("t_login_gone", "wrong")
-                   Assert.Equal({"このユーザーがアクセスできるデータベースはありません。", "データベース を選択してください。"}, UI.Messages)
+                   Assert.Contains("Access denied", UI.Messages(0))
+                   Assert.Equal("データベース を選択してください。", UI.Messages(1))
                    f.txtPW.Text = UI.PASSWORD
                    f.cbxDb.DroppedDown = True
                    f.cbxDb.DroppedDown = False
