@@ -321,7 +321,7 @@ Public Class F121_Post2
                 End If
             Else
                 CC.ShowMsg("転記元テーブルの選択が不適切です。", "EXC")
-                F120_Post1.Show()
+                ' Form_Closing shows F120 again.
                 Me.Close()
             End If
 
@@ -434,7 +434,7 @@ Public Class F121_Post2
                 Case "BOO"
                     work = " tinyint(1), "
                 Case "BYT"
-                    work = " tinyint, "
+                    work = " tinyint unsigned, "
                 Case "DAT"
                     work = " datetime, "
                 Case "DEC", "DOU"
@@ -460,16 +460,16 @@ Public Class F121_Post2
 
         ' MySQL へフィールド定義を発行する -------------------------
         Dim mcnn As New MySqlConnection(_cnst)
-        mcnn.Open()
         Dim mcmd As New MySqlCommand
         With mcmd
             .Connection = mcnn
             .CommandText = cree
             Try
+                mcnn.Open()
                 .ExecuteNonQuery()
             Catch ex As Exception
-                ' When CREATE TABLE fails, everything is closed and no rows are written. The
-                ' button is enabled again so the user can retry.
+                ' When the connection or CREATE TABLE fails, everything is closed and no rows are
+                ' written. The button is enabled again so the user can retry.
                 mcnn.Close()
                 mcnn = Nothing
                 dsr.Close()
