@@ -90,8 +90,9 @@ Public Class F150_ColumnOperation
             If F.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ShowGrid(tblname)
                 ' ShowGrid rebinds the grid and clears its selection, so the same row index is
-                ' selected again and scrolled into view.
+                ' selected again, remembered as clicked, and scrolled into view.
                 grdView.Rows(SI).Selected = True
+                _gridSI = SI
                 grdView.FirstDisplayedScrollingRowIndex = SI
                 ' ShowGrid re-enabled Add, so the buttons are switched back to match the
                 ' reselected row.
