@@ -38,7 +38,7 @@ Public Class F110_TableRead
     Private Sub btnRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRead.Click
         Dim count As Integer
         Dim sql As String
-        ' A database without tables has no selected item; the table name is then empty.
+        ' A database without tables has no selected item, and then no table name is passed on.
         Dim table As String = CStr(Me.lbxTable.SelectedItem)
         '***********************************************************
         ' SQLをチェック
