@@ -70,8 +70,8 @@ Public Class CC
         da.Fill(dt)
         If 0 < dt.Rows.Count Then
           For i As Integer = 0 To dt.Rows.Count - 1
-            Dim dgetstr As String = dt.Rows(i).Item(0).ToString
-            If Not baseList.Contains(dgetstr.ToLower) Then strList.Add(dt.Rows(i).Item(0).ToString)
+            Dim schemaName As String = dt.Rows(i).Item(0).ToString
+            If Not baseList.Contains(schemaName.ToLower) Then strList.Add(schemaName)
           Next
         End If
       End Using
@@ -178,8 +178,8 @@ Public Class CC
     ElseIf clmname.Contains(".") Then
       bRtn = False
     Else
-      Dim strHush() As Char = Path.GetInvalidFileNameChars
-      For Each cr As Char In strHush
+      Dim invalidChars() As Char = Path.GetInvalidFileNameChars
+      For Each cr As Char In invalidChars
         If clmname.Contains(cr) Then
           bRtn = False
           Exit For
@@ -240,30 +240,29 @@ Public Class CC
   Public Shared Function IsDefaultOK(ByVal stype As String, ByVal sdef As String, ByVal usChecked As Boolean) As Boolean
     ' usChecked selects the unsigned range. Types not listed below, such as the character and text
     ' types, accept any default.
-    Dim dummy As Object = 0
     Dim rtnBool As Boolean = True
 
     Select Case stype
       Case TYP_BIT
-        Dim ulongVal As UInt64 = CULng(dummy)
+        Dim ulongVal As UInt64
         ' A bit default is accepted as any non-negative whole number that fits in 64 bits.
         rtnBool = UInt64.TryParse(sdef, ulongVal)
       Case TYP_TIN
         If usChecked Then
-          Dim byteVal As Byte = CByte(dummy)
+          Dim byteVal As Byte
           ' For these integer types the .NET type's own range does the check: unsigned tinyint
           ' maps to Byte (0–255) and signed tinyint to SByte (-128–127).
           rtnBool = Byte.TryParse(sdef, byteVal)
         Else
-          Dim sbyteVal As SByte = CSByte(dummy)
+          Dim sbyteVal As SByte
           rtnBool = SByte.TryParse(sdef, sbyteVal)
         End If
       Case TYP_SIN
         If usChecked Then
-          Dim ushortVal As UInt16 = CUShort(dummy)
+          Dim ushortVal As UInt16
           rtnBool = UInt16.TryParse(sdef, ushortVal)
         Else
-          Dim shortVal As Int16 = CShort(dummy)
+          Dim shortVal As Int16
           rtnBool = Int16.TryParse(sdef, shortVal)
         End If
       Case TYP_MIN
@@ -284,18 +283,18 @@ Public Class CC
         End If
       Case TYP_INT
         If usChecked Then
-          Dim uintVal As UInt32 = CUInt(dummy)
+          Dim uintVal As UInt32
           rtnBool = UInt32.TryParse(sdef, uintVal)
         Else
-          Dim intVal As Int32 = CInt(dummy)
+          Dim intVal As Int32
           rtnBool = Int32.TryParse(sdef, intVal)
         End If
       Case TYP_BIG
         If usChecked Then
-          Dim ulongVal As UInt64 = CULng(dummy)
+          Dim ulongVal As UInt64
           rtnBool = UInt64.TryParse(sdef, ulongVal)
         Else
-          Dim longVal As Int64 = CLng(dummy)
+          Dim longVal As Int64
           rtnBool = Int64.TryParse(sdef, longVal)
         End If
       Case TYP_FLT
@@ -308,7 +307,7 @@ Public Class CC
             rtnBool = 0 <= singleVal
           End If
         Else
-          Dim singleVal As Single = CSng(dummy)
+          Dim singleVal As Single
           rtnBool = Single.TryParse(sdef, singleVal)
         End If
       Case TYP_DBL
@@ -319,7 +318,7 @@ Public Class CC
             rtnBool = 0 <= doubleVal
           End If
         Else
-          Dim doubleVal As Double = CDbl(dummy)
+          Dim doubleVal As Double
           rtnBool = Double.TryParse(sdef, doubleVal)
         End If
       Case TYP_DEC
@@ -330,7 +329,7 @@ Public Class CC
             rtnBool = 0 <= decVal
           End If
         Else
-          Dim decVal As Decimal = CDec(dummy)
+          Dim decVal As Decimal
           rtnBool = Decimal.TryParse(sdef, decVal)
         End If
       Case TYP_DAT, TYP_DTM
@@ -602,18 +601,18 @@ Public Class CC
   Public Shared Sub CtrlKeyDown(ByVal vform As Form, ByVal e As System.Windows.Forms.KeyEventArgs)
     ' Ctrl+Enter is left alone so the control still receives it.
     If (e.KeyCode = Keys.Enter) AndAlso (Not e.Control) Then
-      Dim bShift As Boolean
+      Dim bForward As Boolean
       ' Only a bare Shift counts as backward: Shift+Enter moves focus to the previous control,
       ' while plain Enter or Enter with any other modifier mix moves forward.
       If e.Modifiers = Keys.Shift Then
-        bShift = False
+        bForward = False
       Else
-        bShift = True
+        bForward = True
       End If
       ' Suppressing the key press stops the Enter from reaching the focused control, so a text box
       ' gets no newline and no beep sounds.
       e.SuppressKeyPress = True
-      vform.SelectNextControl(vform.ActiveControl, bShift, True, True, True)
+      vform.SelectNextControl(vform.ActiveControl, bForward, True, True, True)
     End If
   End Sub
   ''' <summary>
