@@ -419,7 +419,7 @@ Public Class F100_CreateTable
     'grdView_EditCtrlShow       clmType(データ型)フォーカスによるコンボボックス展開状態にする。
     'grdView_CellEndEdit        clmType(データ型)コンボイベントの無効化
     'grdView_SelectionChanged : アクティブな行により、btnUp, btnDownのEnabled変更。
-    'grdView_RowAdded           行追加されたら、clmTypeにコンボボックス項目を設定する。
+    'grdView_RowsAdded          行追加されたら、clmTypeにコンボボックス項目を設定する。
     'grdView_CellValidating   : clmSize取得値=数値
     'grdView_CellEnter        : clmType取得時、コンボボックスを展開状態にする。
 
@@ -531,13 +531,12 @@ Public Class F100_CreateTable
         Dim prmsg As String
 
         With vclm
-            ' Despite its name, this local holds the column's data type, not the table name.
-            Dim table As String = .clmtype
+            Dim dtype As String = .clmtype
             Dim dsize As String = .dsize
 
             prmsg = "[" & .clmname & "]カラム"
 
-            If table.Length = 0 Then
+            If dtype.Length = 0 Then
                 'データ型([データ型]カラム)未入力
                 grdView.ClearSelection()
                 grdView.Rows(vidx).Selected = True
@@ -571,7 +570,7 @@ Public Class F100_CreateTable
 
             ' Only varchar requires a size here; char, decimal, double and float may be left
             ' empty.
-            If (table = TYP_VCH) AndAlso (dsize.Length = 0) Then
+            If (dtype = TYP_VCH) AndAlso (dsize.Length = 0) Then
                 'varchar型のSize未入力
                 grdView.ClearSelection()
                 grdView.Rows(vidx).Selected = True
@@ -863,11 +862,11 @@ ERR_AIC_INVALID_COLUMN:
     'データ型(sColumn.clmtype)varchar,char,double,float,decimalのサイズ
     '　整数と算定可能な小数の入力チェック
     Private Sub CheckDgvClmSize(ByVal ridx As Integer, ByVal e As DataGridViewCellValidatingEventArgs)
-        Dim gridview As DataGridViewRow = grdView.Rows(ridx)
+        Dim gridRow As DataGridViewRow = grdView.Rows(ridx)
         ' FormattedValue is the text being committed; Value still holds the previous content
         ' during validation.
         Dim dsize As String = NullCheck(e.FormattedValue).Trim
-        Dim clmen As Integer ' varchar, charフィールドの場合の最大長
+        Dim maxLen As Integer ' varchar, charフィールドの場合の最大長
         Dim retint As Integer
         Dim retbool As Boolean
         Dim vmsg As String
@@ -877,31 +876,30 @@ ERR_AIC_INVALID_COLUMN:
             Exit Sub
         End If
 
-        Dim dtype = NullCheck(gridview.Cells(CLM_TYP).Value).ToString
+        Dim dtype As String = NullCheck(gridRow.Cells(CLM_TYP).Value)
 
         Select Case dtype
             Case TYP_CHR, TYP_VCH
                 '数値チェック
                 If dtype = TYP_CHR Then
-                    clmen = 255
+                    maxLen = 255
                 Else
-                    clmen = 65535
+                    maxLen = 65535
                 End If
 
                 'varchar, charフィールド
-                retint = 0
                 ' TryParse rejects fractions, separators and values beyond Integer range. The
-                ' accepted range is 1 to clmen, as the message states.
+                ' accepted range is 1 to maxLen, as the message states.
                 retbool = Integer.TryParse(dsize, retint)
                 If retbool Then
                     If retint <= 0 Then
                         retbool = False
-                    ElseIf clmen < retint Then
+                    ElseIf maxLen < retint Then
                         retbool = False
                     End If
                 End If
                 If retbool = False Then
-                    vmsg = "[Size]は 1～" & clmen.ToString & " の整数で入力してください。"
+                    vmsg = "[Size]は 1～" & maxLen.ToString & " の整数で入力してください。"
                     ShowMsg(vmsg)
                     ' Cancelling keeps the cell in edit mode until a valid or empty size is
                     ' entered.
@@ -1034,7 +1032,7 @@ ERR_AIC_INVALID_COLUMN:
 
     'データ型によるセル属性設定
     Private Sub SetDgvColumn(ByVal ridx As Integer, ByVal vtype As String)
-        Dim gridview As DataGridViewRow = grdView.Rows(ridx)
+        Dim gridRow As DataGridViewRow = grdView.Rows(ridx)
 
         'サイズ入力
         Select Case vtype
@@ -1043,35 +1041,35 @@ ERR_AIC_INVALID_COLUMN:
                  TYP_DBL, TYP_FLT, TYP_DEC
                 ' Mono keeps a cell read-only while its column is; other types lock theirs below.
                 grdView.Columns(CLM_SIZ).ReadOnly = False
-                gridview.Cells(CLM_SIZ).ReadOnly = False
-                gridview.Cells(CLM_SIZ).Style.BackColor = COL_WIN
+                gridRow.Cells(CLM_SIZ).ReadOnly = False
+                gridRow.Cells(CLM_SIZ).Style.BackColor = COL_WIN
             Case Else
-                gridview.Cells(CLM_SIZ).ReadOnly = True
-                gridview.Cells(CLM_SIZ).Style.BackColor = COL_CTR
+                gridRow.Cells(CLM_SIZ).ReadOnly = True
+                gridRow.Cells(CLM_SIZ).Style.BackColor = COL_CTR
                 ' Clearing matters because GetSqlDetail appends any non-empty size, even for
                 ' types that take none.
-                gridview.Cells(CLM_SIZ).Value = String.Empty
+                gridRow.Cells(CLM_SIZ).Value = String.Empty
         End Select
 
         'unsigned, zerofill
         Select Case vtype
             Case TYP_BIG, TYP_DBL, TYP_FLT, TYP_MIN, _
                  TYP_INT, TYP_SIN, TYP_TIN, TYP_DEC
-                gridview.Cells(CLM_UNS).ReadOnly = False
-                gridview.Cells(CLM_UNS).Style.BackColor = COL_WIN
+                gridRow.Cells(CLM_UNS).ReadOnly = False
+                gridRow.Cells(CLM_UNS).Style.BackColor = COL_WIN
 
-                gridview.Cells(CLM_ZFL).ReadOnly = False
-                gridview.Cells(CLM_ZFL).Style.BackColor = COL_WIN
+                gridRow.Cells(CLM_ZFL).ReadOnly = False
+                gridRow.Cells(CLM_ZFL).Style.BackColor = COL_WIN
             Case Else '文字列、日付型、bit
                 ' Cleared as well as locked, so a flag set under an earlier numeric type does
                 ' not remain.
-                gridview.Cells(CLM_UNS).Value = False
-                gridview.Cells(CLM_UNS).ReadOnly = True
-                gridview.Cells(CLM_UNS).Style.BackColor = COL_CTR
+                gridRow.Cells(CLM_UNS).Value = False
+                gridRow.Cells(CLM_UNS).ReadOnly = True
+                gridRow.Cells(CLM_UNS).Style.BackColor = COL_CTR
 
-                gridview.Cells(CLM_ZFL).Value = False
-                gridview.Cells(CLM_ZFL).ReadOnly = True
-                gridview.Cells(CLM_ZFL).Style.BackColor = COL_CTR
+                gridRow.Cells(CLM_ZFL).Value = False
+                gridRow.Cells(CLM_ZFL).ReadOnly = True
+                gridRow.Cells(CLM_ZFL).Style.BackColor = COL_CTR
         End Select
     End Sub
 
