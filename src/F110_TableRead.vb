@@ -133,9 +133,9 @@ Public Class F110_TableRead
     End Sub
 
     Private Sub lbxTable_SIChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbxTable.SelectedIndexChanged
-        If Me.lbxTable.SelectedIndex < 0 Then                                   'Int32
+        If Me.lbxTable.SelectedIndex < 0 Then
             '***********************************************************
-            ' FillLbxTables において、一覧のクリアにより生じるので、 return
+            ' FillLbxTable において、一覧のクリアにより生じるので、 return
             '***********************************************************
             Return
         End If
@@ -172,9 +172,9 @@ Public Class F110_TableRead
 
     Private Function CheckBeforeRead(ByVal vsql As String, ByRef vcount As Integer) As Boolean
         Dim countBf As Integer
-        Dim iField As Integer                   'Int32
-        Dim fieldNull As Integer
-        Dim strFields As String
+        Dim iField As Integer
+        Dim fieldCount As Integer
+        Dim fieldName As String
         Dim rd As MySqlDataReader
 
         ' Rows are counted on top of the value passed in; the caller passes 0.
@@ -187,17 +187,16 @@ Public Class F110_TableRead
                 cn.Open()
                 Using cmd As New MySqlCommand(vsql, cn)
                     rd = cmd.ExecuteReader
-                    fieldNull = rd.FieldCount
-                    If fieldNull < 1 Then
+                    fieldCount = rd.FieldCount
+                    If fieldCount < 1 Then
                         rd.Close()
                         rd = Nothing
                         CC.ShowMsg("読出す列が存在しません。", "EXC")
                         Return False
                     End If
-                    strFields = String.Empty
-                    For iField = 0 To fieldNull - 1
-                        strFields = rd.GetName(iField)
-                        If strFields.Trim.Length = 0 Then     '列名の存在しないフィールドが有ったら
+                    For iField = 0 To fieldCount - 1
+                        fieldName = rd.GetName(iField)
+                        If fieldName.Trim.Length = 0 Then     '列名の存在しないフィールドが有ったら
                             rd.Close()
                             rd = Nothing
                             Dim msg As String
@@ -272,10 +271,9 @@ Public Class F110_TableRead
     Private Sub PutSQL()
         Dim condition As String
         Dim cbxSel As String
-        Dim strSQL As String
         Dim strField As String
         Dim table As String
-        Dim i As Integer                'Int32
+        Dim i As Integer
 
         If Not Me.chkAutoSql.Checked OrElse Me.lbxTable.SelectedIndex < 0 Then Return
         table = Me.lbxTable.SelectedItem.ToString
