@@ -84,7 +84,7 @@ Public Class F111_TableView
       Me.Enabled = False
       '終了前にグリッドのデータソースから切り離し
       grdView.DataSource = Nothing
-      '４．テーブル
+      'テーブルを解放
       If Not (_dt Is Nothing) Then
          ' The grid was unbound first, so clearing the table does not update a bound grid.
          _dt.Clear()
@@ -149,11 +149,11 @@ Public Class F111_TableView
    Private Sub ShowGrid()
       'ループ用変数
       Dim i As Integer
-      '１．読み込み中に実行されたかどうか
-      Dim iFlgExec As Boolean = False
-      '２．読み込んだフィールド数
+      '読み込みを中断したかどうか
+      Dim bAborted As Boolean = False
+      '読み込んだフィールド数
       Dim iFld As Integer = 0
-      '３．読み込んだレコード数
+      '読み込んだレコード数
       Dim iRec As Integer = 0
       '待機ダイアログを定義
       Dim wd As FWaitDialog = New FWaitDialog
@@ -164,8 +164,7 @@ Public Class F111_TableView
       Try
          With wd
             .Text = "読取り中・・・"
-            Dim wOwner As Form = Me
-            .Owner = wOwner
+            .Owner = Me
             '表示するメッセージ
             .MainMsg = "進行状況を表示しています……"
             '進行状況の上限値
@@ -245,7 +244,7 @@ Public Class F111_TableView
                         ElseIf wd.IsAborting Then
                            ' The abort is only acted on after the reader and connection are
                            ' disposed.
-                           iFlgExec = True
+                           bAborted = True
                            Exit While
                         Else
                            'バー更新前の処理
@@ -275,7 +274,7 @@ Public Class F111_TableView
             cn.Close()
          End Using
 			'中断処理の時処理から抜ける
-         If iFlgExec = True Then
+         If bAborted = True Then
             wd.Close()
 				Me.btnSave.Enabled = False
 				'終了中でないなら、コントロールをイネーブルにする
