@@ -171,7 +171,7 @@ Public Class F114_ReadView
         PutSQL()
     End Sub
 
-    ' 視点リストクリック
+    ' ビューリストクリック
     Private Sub lbxView_SIChanged(ByVal sender As System.Object, _
                ByVal e As System.EventArgs) Handles lbxView.SelectedIndexChanged
 
@@ -444,20 +444,20 @@ Public Class F114_ReadView
         Dim i As Integer
         Dim strview As String
         Dim strField As String
-        Dim strSql As String
-        Dim strColumn As String
+        Dim cbxSel As String
+        Dim condition As String
         Dim clb As CheckedListBox
 
 
         strview = Me.lbxView.SelectedItem.ToString
-        strSql = Me.cbxSelect.Text
-        If strSql = "なし" Then
-            strSql = " "
+        cbxSel = Me.cbxSelect.Text
+        If cbxSel = "なし" Then
+            cbxSel = " "
         Else
-            strSql = " " & strSql & " "
+            cbxSel = " " & cbxSel & " "
         End If
 
-        strColumn = Me.tbxCondition.Text.Trim
+        condition = Me.tbxCondition.Text.Trim
 
         ' SQL文の作成
         strField = String.Empty
@@ -485,7 +485,7 @@ Public Class F114_ReadView
         ' For example, DISTINCT, columns a and b, view v and condition "WHERE x>1" give "SELECT
         ' DISTINCT a,b FROM v WHERE x>1". With "なし" it gives "SELECT a,b FROM v " followed by the
         ' condition.
-        Me.tbxSQL.Text = "SELECT" & strSql & strField & " FROM " & strview & " " & strColumn
+        Me.tbxSQL.Text = "SELECT" & cbxSel & strField & " FROM " & strview & " " & condition
         _eventTb = True                                                     ' イベント処理
 
     End Sub
