@@ -16,11 +16,11 @@ Public Class F140_Backup
     ''' </summary>
     Private Sub btnBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackup.Click
 
-        Dim cmd As String
+        Dim dumpPath As String
 
         ' mysqldump.exeのパスの確認
-        cmd = txtDumpPath.Text
-        If cmd.Length = 0 Then
+        dumpPath = txtDumpPath.Text
+        If dumpPath.Length = 0 Then
             ShowMsg("mysqldump.exeのパス を入力してください。", "EXC")
             btnDumpPath.Focus()
             Exit Sub
@@ -48,9 +48,9 @@ Public Class F140_Backup
             bfile = SaveDlg.FileName
             ' プロセスの起動
             Dim p As New System.Diagnostics.Process
-            p.StartInfo.FileName = cmd
+            p.StartInfo.FileName = dumpPath
             ' プロセスの作業ディレクトリを指定する
-            p.StartInfo.WorkingDirectory = AdjustDir(Path.GetDirectoryName(cmd))
+            p.StartInfo.WorkingDirectory = AdjustDir(Path.GetDirectoryName(dumpPath))
 
             ' コマンドライン引数を指定する
             p.StartInfo.Arguments = "--host=""" & My.Settings.F000Computer & """ -u """ & txtUser1.Text.Trim & """ -p""" & txtPW1.Text & """ --databases """ & cbxDbBU.SelectedItem.ToString & """ -r """ & bfile & """"
@@ -353,16 +353,16 @@ Public Class F140_Backup
     End Sub
 
     Private Sub InitializeForm()
-        Dim susi As String
+        Dim exePath As String
 
         '' データベースのバックアップ
-        susi = My.Settings.F140PathDumpExe
-        If System.IO.File.Exists(susi) = False Then
-            susi = String.Empty
-            My.Settings.F140PathDumpExe = susi
+        exePath = My.Settings.F140PathDumpExe
+        If System.IO.File.Exists(exePath) = False Then
+            exePath = String.Empty
+            My.Settings.F140PathDumpExe = exePath
             My.Settings.Save()
         End If
-        txtDumpPath.Text = susi
+        txtDumpPath.Text = exePath
 
         txtUser1.Text = My.Settings.F140User1
         txtPW1.Text = My.Settings.F140PW1
@@ -371,13 +371,13 @@ Public Class F140_Backup
 
 
         '' データベースの復元
-        susi = My.Settings.F140PathMySqlExe
-        If System.IO.File.Exists(susi) = False Then
-            susi = String.Empty
-            My.Settings.F140PathMySqlExe = susi
+        exePath = My.Settings.F140PathMySqlExe
+        If System.IO.File.Exists(exePath) = False Then
+            exePath = String.Empty
+            My.Settings.F140PathMySqlExe = exePath
             My.Settings.Save()
         End If
-        txtMySqlPath.Text = susi
+        txtMySqlPath.Text = exePath
 
         txtUser2.Text = My.Settings.F140User2
         txtPW2.Text = My.Settings.F140PW2
