@@ -262,7 +262,7 @@ Public Class F152_AlterColumn
             ' name. The duplicate check compares against FieldMod, not Field.
             row = _dt.Select(CLM_FLDM & " = " & CC.Apo(cnm))
         Catch ex As Exception
-            CC.ShowMsg("このカラム名は不適切です。" & Chr(&HD) & Chr(&HA) & ex.Message)
+            CC.ShowMsg("このカラム名は不適切です。" & vbCrLf & ex.Message)
             e.Cancel = True
             tbxNewClmName.SelectAll()
             Exit Sub
