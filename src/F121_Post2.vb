@@ -385,28 +385,28 @@ Public Class F121_Post2
         ' the failure paths turn it back on; after success it stays off.
         btnPost.Enabled = False
 
-        Dim dtb(cnt - 1) As String
+        Dim fldNames(cnt - 1) As String
         For i = 0 To cnt - 1
-            dtb(i) = lbxSelected.Items(i).ToString
+            fldNames(i) = lbxSelected.Items(i).ToString
         Next i
 
         Dim flds As String = String.Empty
-        Dim fdsq As String = String.Empty
+        Dim fldsMySql As String = String.Empty
         For i = 0 To cnt - 1
-            flds &= "[" & dtb(i).Trim & "], "
-            fdsq &= dtb(i).Trim & ", "
+            flds &= "[" & fldNames(i).Trim & "], "
+            fldsMySql &= fldNames(i).Trim & ", "
         Next i
         flds = flds.Trim
-        ' Same trailing-comma removal. "[a], [b], " is trimmed to "[a], [b]," and then cut to
+        ' Trailing-comma removal. "[a], [b], " is trimmed to "[a], [b]," and then cut to
         ' "[a], [b]".
         flds = flds.Substring(0, flds.Length - 1)
-        fdsq = fdsq.Trim
-        fdsq = fdsq.Substring(0, fdsq.Length - 1)
+        fldsMySql = fldsMySql.Trim
+        fldsMySql = fldsMySql.Substring(0, fldsMySql.Length - 1)
         '   →flds = "[field1], [field2] ..., [fieldn]"
-        '   →fdsq = "field1, field2, ..., fieldn"
+        '   →fldsMySql = "field1, field2, ..., fieldn"
 
         conn = New OleDbConnection(CC.PreCnStAc & CC.AccessOP)
-        Dim cree As String = String.Empty ' フィールド定義のストリング
+        Dim sqlcreate As String = String.Empty ' フィールド定義のストリング
         Dim work As String
         Dim types As String
         Dim inst As String      '  INSERT文生成のため
@@ -415,7 +415,7 @@ Public Class F121_Post2
         Me.Cursor = Cursors.WaitCursor
 
         ' [CREATE TABLE テーブル名 (]
-        cree = "CREATE TABLE " & CC.ToTable120 & "("
+        sqlcreate = "CREATE TABLE " & CC.ToTable120 & "("
 
         conn.Open()
         ' The reader's column order follows the selected-list order, so index i means the same
@@ -426,8 +426,8 @@ Public Class F121_Post2
         For i = 0 To cnt - 1
             ' GetFieldType gives a name such as "System.Int32". Characters 7 to 9 are the first
             ' three letters after "System.", so "System.Int32", "System.Int16" and "System.Int64"
-            ' all give "INT", and "System.Single" gives "SIN". Column i here must be dtb(i), which
-            ' holds because the SELECT lists the fields in that order.
+            ' all give "INT", and "System.Single" gives "SIN". Column i here must be fldNames(i),
+            ' which holds because the SELECT lists the fields in that order.
             types = dsr.GetFieldType(i).ToString.Substring(7, 3).ToUpper
             work = String.Empty
             Select Case types
@@ -447,23 +447,23 @@ Public Class F121_Post2
                     work = " text, "
             End Select
             '   →work = "[フィールド名] [データタイプ], "
-            cree &= dtb(i) & work
+            sqlcreate &= fldNames(i) & work
 
         Next i
-        '   → cree ＝ "CREATE TABLE テーブル名 ([フィールド名] [データタイプ], .... )
+        '   → sqlcreate ＝ "CREATE TABLE テーブル名 ([フィールド名] [データタイプ], .... )
 
-        cree = cree.Trim
+        sqlcreate = sqlcreate.Trim
         ' After Trim the string ends in a comma. For example "CREATE TABLE t(a int, b text,"
         ' becomes "CREATE TABLE t(a int, b text) DEFAULT CHARSET=utf8".
-        cree = cree.Substring(0, cree.Length - 1) & ") DEFAULT CHARSET=utf8"
-        '   → cree = "CREATE TABLE テーブル名 ([フィールド名] [デｰﾀﾀｲﾌﾟ], ... ) DEFAULT CHARSET=utf8"
+        sqlcreate = sqlcreate.Substring(0, sqlcreate.Length - 1) & ") DEFAULT CHARSET=utf8"
+        '   → sqlcreate = "CREATE TABLE テーブル名 ([フィールド名] [デｰﾀﾀｲﾌﾟ], ... ) DEFAULT CHARSET=utf8"
 
         ' MySQL へフィールド定義を発行する -------------------------
         Dim mcnn As New MySqlConnection(_cnst)
         Dim mcmd As New MySqlCommand
         With mcmd
             .Connection = mcnn
-            .CommandText = cree
+            .CommandText = sqlcreate
             Try
                 mcnn.Open()
                 .ExecuteNonQuery()
@@ -485,7 +485,7 @@ Public Class F121_Post2
         mcmd = Nothing
 
         ' --- データ部のストリング --------------------------------
-        inst = "INSERT INTO " & CC.ToTable120 & " (" & fdsq & ") VALUES ("
+        inst = "INSERT INTO " & CC.ToTable120 & " (" & fldsMySql & ") VALUES ("
         For i = 0 To cnt - 1
             ' Placeholder names must be built by the same expression as paraName below, or the
             ' parameters will not match the SQL.
