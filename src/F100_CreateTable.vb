@@ -435,7 +435,7 @@ Public Class F100_CreateTable
         If e.ColumnIndex = 1 Then
             ' Mono's grid raises no RowsAdded for a row the user starts in the new-row line, so
             ' such a row gets its type items here.
-            If CType(grdView.Rows(e.RowIndex).Cells(CLM_TYP), DataGridViewComboBoxCell).Items.Count = 0 Then SetItems2DataTypeCell(grdView.Rows(e.RowIndex).Cells(CLM_TYP))
+            SetItems2DataTypeCell(grdView.Rows(e.RowIndex).Cells(CLM_TYP))
             'コンボボックスのフォーカス時コンボボックス展開
             If grdView.BeginEdit(False) Then CType(grdView.EditingControl, ComboBox).DroppedDown = True
         End If
@@ -474,11 +474,10 @@ Public Class F100_CreateTable
 
         'rowcount - 1は新規行なので、rowcount - 2が追加された行
         If 1 < rowcount Then
-            ' Assumes the added row sits just above the placeholder at rowcount - 2. A row moved by
-            ' btnUp or btnDown is inserted again with its items, so a cell that has them keeps them.
+            ' Assumes the added row sits just above the placeholder at rowcount - 2.
             Dim Row As DataGridViewRow = grdView.Rows(rowcount - 2)
             Dim Cell As DataGridViewCell = Row.Cells(CLM_TYP)
-            If CType(Cell, DataGridViewComboBoxCell).Items.Count = 0 Then SetItems2DataTypeCell(Cell)
+            SetItems2DataTypeCell(Cell)
         End If
     End Sub
 
@@ -1023,6 +1022,8 @@ ERR_AIC_INVALID_COLUMN:
     Private Sub SetItems2DataTypeCell(ByVal vcell As DataGridViewCell)
         ' The cast requires a cell from the clmType combo column.
         Dim vcbc As DataGridViewComboBoxCell = CType(vcell, DataGridViewComboBoxCell)
+        ' A cell that has its items keeps them: a row moved by btnUp or btnDown, or entered again.
+        If 0 < vcbc.Items.Count Then Exit Sub
 
         'コンボボックス項目にCC.TYPCOLの値を設定
         For it As Integer = 0 To TYPCOL.Length - 1
