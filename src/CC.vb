@@ -459,6 +459,12 @@ Public Class CC
     Dim sTmp As String = "'" + vitem + "'"
     Return sTmp
   End Function
+  ''' <summary>識別子をバッククォートで囲む</summary>
+  Public Shared Function QuoteIdentifier(ByVal vname As String) As String
+    ' Doubles any backtick inside the name so it stays one quoted identifier, e.g. a`b becomes
+    ' `a``b`.
+    Return "`" & vname.Replace("`", "``") & "`"
+  End Function
   ''' <summary>
   ''' ファイルが使用中でないかを返す
   ''' </summary>

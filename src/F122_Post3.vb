@@ -209,14 +209,6 @@ Public Class F122_Post3
 
     End Sub
 
-    ''' <summary>
-    ''' MySQLの識別子をバッククォートで囲む
-    ''' </summary>
-    Private Function QuoteIdentifier(ByVal vname As String) As String
-        ' Doubles any backtick inside the name so it stays one quoted identifier.
-        Return "`" & vname.Replace("`", "``") & "`"
-    End Function
-
 #End Region
 
 End Class

@@ -95,11 +95,6 @@ Public Class F130_Operation
 #End Region
 
 #Region "メソッド"
-    ''' <summary>識別子をバッククォートで囲む</summary>
-    Private Function QuoteIdentifier(ByVal vname As String) As String
-        Return "`" & vname.Replace("`", "``") & "`"
-    End Function
-
     ''' <summary>フォームの初期化メソッド（フォームロードで動作）</summary>
     Private Sub InitializeForm()
         ' Adding items selects nothing, so no table is loaded until one is chosen.

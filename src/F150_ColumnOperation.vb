@@ -231,13 +231,6 @@ Public Class F150_ColumnOperation
 #End Region
 
 #Region "メソッド"
-    ''' <summary>識別子をバッククォートで囲む</summary>
-    Private Function QuoteIdentifier(ByVal vname As String) As String
-        ' Doubles any backtick inside the name so it stays one quoted identifier, e.g. a`b becomes
-        ' `a``b`.
-        Return "`" & vname.Replace("`", "``") & "`"
-    End Function
-
     ''' <summary>選択リストボックスにテーブルリストをセットする</summary>
     Private Sub FillLbxTable()
         Dim lst As List(Of String) = CC.GetTableList

@@ -321,7 +321,7 @@ Public Class F151_AddColumn
             Case STR_LAST
             ' Nothing is written here, so MySQL appends the column at the end.
             Case Else
-                sql &= " AFTER `" & pos.Replace("`", "``") & "`"
+                sql &= " AFTER " & QuoteIdentifier(pos)
         End Select
         ' Example: varchar, size 20, default abc, not null, after col1 gives "ALTER TABLE t ADD c
         ' varchar (20) default 'abc' not null AFTER `col1`".

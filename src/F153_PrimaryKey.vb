@@ -63,11 +63,6 @@ Public Class F153_PrimaryKey
 #End Region
 
 #Region " メソッド "
-    ''' <summary>識別子をバッククォートで囲む</summary>
-    Private Function QuoteIdentifier(ByVal vname As String) As String
-        Return "`" & vname.Replace("`", "``") & "`"
-    End Function
-
     ''' <summary>主キー設定のSQLを返す（何もしない場合は空文字）</summary>
     Private Function GetSql() As String
         ' e.g. ALTER TABLE `t` DROP PRIMARY KEY, ADD PRIMARY KEY (`a`,`b`)
